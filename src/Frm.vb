@@ -13,6 +13,14 @@ Partial Public Class Frm
         AddHandler PBZY.MouseDown, AddressOf PBZY_MouseDown
     End Sub
 
+    ' MouseButtons.Left, Right and Middle divided by Left give the button numbers 1, 2 and 4.
+    Private Sub PBXY_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ClickPB(0, e.X, e.Y, e.Button \ MouseButtons.Left)
+    End Sub
+    Private Sub PBZY_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ClickPB(1, e.X, e.Y, e.Button \ MouseButtons.Left)
+    End Sub
+
 #Region " EVENTS- DO NOT EDIT "
     Private Sub PBXY_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBXY.MouseMove
         MovePB(0, e.X, e.Y)
