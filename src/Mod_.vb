@@ -215,7 +215,9 @@ Public Class Particles
             End If
             d = ParT.size / 2
             graph(0).FillEllipse(SUBt, ParT.x - d, ParT.y - d, ParT.size, ParT.size)
-            graph(1).FillEllipse(SUBt, ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+            ' Mono's GDI+ keeps a brush's colour per Graphics once used, so graph(1) gets a brush
+            ' of SUBt's current colour.
+            graph(1).FillEllipse(New SolidBrush(SUBt.Color), ParT.z - d, ParT.y - d, ParT.size, ParT.size)
             ParT = Nothing
         Next
     End Sub
@@ -238,7 +240,8 @@ Public Class Particles
                 End If
                 d = ParT.size / 2
                 graph(0).FillEllipse(SUBt, ParT.x - d, ParT.y - d, ParT.size, ParT.size)
-                graph(1).FillEllipse(SUBt, ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+                ' As in PrintPart: Mono needs a brush of the current colour for graph(1).
+                graph(1).FillEllipse(New SolidBrush(SUBt.Color), ParT.z - d, ParT.y - d, ParT.size, ParT.size)
             End If
             ParT = Nothing
         Next
