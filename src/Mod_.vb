@@ -68,7 +68,8 @@ Public Class Particles
     End Sub
 
     Public Sub NewPart(ByVal x As Integer, ByVal y As Integer, ByVal z As Integer, ByVal size As Integer, ByVal weight As Integer, ByVal c1 As Integer, ByVal c2 As Integer, ByVal c3 As Integer, ByVal v1 As Integer, ByVal v2 As Integer, ByVal v3 As Integer, ByVal a1 As Integer, ByVal a2 As Integer, ByVal a3 As Integer)
-        ' hPart holds 256 slots, so nPart can reach 255 at most.
+        ' hPart holds 256 slots, so nPart can reach 255 at most and further particles are not added.
+        If nPart = 255 Then Exit Sub
         nPart += 1
         With hPart(nPart)
             .selected = True

@@ -31,6 +31,11 @@ Public Class ParticlesTests
         AssertDrawn(Color.FromArgb(0, 0, 255), 200, 150, 250)
         ' Nothing is drawn at z in the XY picture, nor at x in the ZY picture.
         AssertDrawn(Color.Black, 100, 60, 50)
+        ' The 257th sphere has no slot and is not added.
+        For i = 0 To 255
+            Add(10, 10, 10)
+        Next
+        Assert.Equal(255, P.nPart)
     End Sub
 
     <Fact>
