@@ -210,8 +210,8 @@ Public Class Particles
                 If ParT.collide = 1 Then
                     SUBt.Color = Color.Red
                 Else
-                    ' Colour components must be 0 to 255, or Color.FromArgb throws.
-                    SUBt.Color = Color.FromArgb(ParT.c(0), ParT.c(1), ParT.c(2))
+                    ' Color.FromArgb throws above 255, so larger components are drawn as 255.
+                    SUBt.Color = Color.FromArgb(Math.Min(ParT.c(0), 255), Math.Min(ParT.c(1), 255), Math.Min(ParT.c(2), 255))
                 End If
             End If
             d = ParT.size / 2

@@ -101,6 +101,12 @@ Public Class ParticlesTests
             Assert.Equal({0, 0, 0}, .v)
             Assert.Equal({0, 0, 0}, .a)
         End With
+        ' A component above 255 is kept and drawn as 255.
+        P.ChangeC(0, 300)
+        P.UnselectAll()
+        P.PrintPart()
+        Assert.Equal(300, P.hPart(0).c(0))
+        AssertDrawn(Color.FromArgb(255, 255, 7), 50, 50, 50)
     End Sub
 
     <Fact>
