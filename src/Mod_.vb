@@ -286,6 +286,7 @@ Public Class Particles
         Dim hP As Particle
         For i = 0 To nPart
             hP = hPart(i)
+            hP.selected = False
             ' x, y and z are properties, so the value passed ByRef is written back after the call.
             GetL(str, hP.x)
             GetL(str, hP.y)
