@@ -218,9 +218,12 @@ Public Class Particles
             graph(0).FillEllipse(SUBt, ParT.x - d, ParT.y - d, ParT.size, ParT.size)
             ' Mono's GDI+ keeps a brush's colour per Graphics once used, so graph(1) gets a brush
             ' of SUBt's current colour.
-            graph(1).FillEllipse(New SolidBrush(SUBt.Color), ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+            Using zyBrush As New SolidBrush(SUBt.Color)
+                graph(1).FillEllipse(zyBrush, ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+            End Using
             ParT = Nothing
         Next
+        SUBt.Dispose()
     End Sub
     ''' <summary>
     ''' Draws only the selected spheres over the existing picture without clearing it, and reuses
@@ -242,10 +245,13 @@ Public Class Particles
                 d = ParT.size / 2
                 graph(0).FillEllipse(SUBt, ParT.x - d, ParT.y - d, ParT.size, ParT.size)
                 ' As in PrintPart: Mono needs a brush of the current colour for graph(1).
-                graph(1).FillEllipse(New SolidBrush(SUBt.Color), ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+                Using zyBrush As New SolidBrush(SUBt.Color)
+                    graph(1).FillEllipse(zyBrush, ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+                End Using
             End If
             ParT = Nothing
         Next
+        SUBt.Dispose()
     End Sub
     Public Sub SelectPart(ByVal index As Integer)
         hPart(index).selected = True
