@@ -12,9 +12,7 @@ Public Class Particles
         Next
     End Sub
     Public Function GetParticle(ByVal index As Integer) As Particle
-        Dim P As New Particle
-        P = CopyPart(hPart(index))
-        Return P
+        Return CopyPart(hPart(index))
     End Function
     Public Function GetPart(ByVal pb As Integer, ByVal xorz As Integer, ByVal y As Integer) As Integer
         Dim i As Integer = -1
@@ -172,9 +170,7 @@ Public Class Particles
     ''' change the stored particle.
     ''' </summary>
     Private Function CopyPart(ByVal part As Particle) As Particle
-        Dim p As New Particle
-        p = part
-        Return p
+        Return part
     End Function
 
     Public Sub PrintPart()
