@@ -175,8 +175,8 @@ Public Class Particles
 
     Public Sub PrintPart()
         Dim i, ii As Integer
-        Dim ParT As Particle
-        Dim SUBt As New SolidBrush(Color.GreenYellow)
+        Dim part As Particle
+        Dim brush As New SolidBrush(Color.GreenYellow)
         Dim d As Single
         ' Flags are reset first because the pair loop below only ever sets them to 1.
         For i = 0 To nPart
@@ -185,41 +185,41 @@ Public Class Particles
         graph(0).Clear(Color.Black)
         graph(1).Clear(Color.Black)
         For i = 0 To nPart
-            ParT = hPart(i)
+            part = hPart(i)
             ' Only later partners are tested here; earlier ones already flagged this particle on
             ' their own pass, so its flag is final before it is coloured.
             For ii = i + 1 To nPart
                 ' Spheres overlap when the squared centre distance is below ((s1+s2)/2)^2, e.g.
                 ' sizes 8 and 10 overlap when centres are closer than 9.
-                If (ParT.x - hPart(ii).x) ^ 2 + (ParT.y - hPart(ii).y) ^ 2 + (ParT.z - hPart(ii).z) ^ 2 < (ParT.size + hPart(ii).size) ^ 2 / 4 Then
-                    ParT.collide = 1
+                If (part.x - hPart(ii).x) ^ 2 + (part.y - hPart(ii).y) ^ 2 + (part.z - hPart(ii).z) ^ 2 < (part.size + hPart(ii).size) ^ 2 / 4 Then
+                    part.collide = 1
                     hPart(ii).collide = 1
                 End If
             Next
             If hPart(i).selected Then
-                If ParT.collide = 1 Then
-                    SUBt.Color = Color.Salmon
+                If part.collide = 1 Then
+                    brush.Color = Color.Salmon
                 Else
-                    SUBt.Color = Color.Yellow
+                    brush.Color = Color.Yellow
                 End If
             Else
-                If ParT.collide = 1 Then
-                    SUBt.Color = Color.Red
+                If part.collide = 1 Then
+                    brush.Color = Color.Red
                 Else
                     ' Color.FromArgb throws above 255, so larger components are drawn as 255.
-                    SUBt.Color = Color.FromArgb(Math.Min(ParT.c(0), 255), Math.Min(ParT.c(1), 255), Math.Min(ParT.c(2), 255))
+                    brush.Color = Color.FromArgb(Math.Min(part.c(0), 255), Math.Min(part.c(1), 255), Math.Min(part.c(2), 255))
                 End If
             End If
-            d = ParT.size / 2
-            graph(0).FillEllipse(SUBt, ParT.x - d, ParT.y - d, ParT.size, ParT.size)
-            ' Mono's GDI+ keeps a brush's colour per Graphics once used, so graph(1) gets a brush
-            ' of SUBt's current colour.
-            Using zyBrush As New SolidBrush(SUBt.Color)
-                graph(1).FillEllipse(zyBrush, ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+            d = part.size / 2
+            graph(0).FillEllipse(brush, part.x - d, part.y - d, part.size, part.size)
+            ' Mono's GDI+ keeps a brush's colour per Graphics once used, so graph(1) gets a new brush
+            ' of the current colour.
+            Using zyBrush As New SolidBrush(brush.Color)
+                graph(1).FillEllipse(zyBrush, part.z - d, part.y - d, part.size, part.size)
             End Using
-            ParT = Nothing
+            part = Nothing
         Next
-        SUBt.Dispose()
+        brush.Dispose()
     End Sub
     ''' <summary>
     ''' Draws only the selected spheres over the existing picture without clearing it, and reuses
@@ -227,27 +227,27 @@ Public Class Particles
     ''' </summary>
     Public Sub PrintFocus()
         Dim i As Integer
-        Dim ParT As Particle
-        Dim SUBt As New SolidBrush(Color.Yellow)
+        Dim part As Particle
+        Dim brush As New SolidBrush(Color.Yellow)
         Dim d As Single
         For i = 0 To nPart
-            ParT = hPart(i)
+            part = hPart(i)
             If hPart(i).selected Then
-                If ParT.collide = 1 Then
-                    SUBt.Color = Color.Salmon
+                If part.collide = 1 Then
+                    brush.Color = Color.Salmon
                 Else
-                    SUBt.Color = Color.Yellow
+                    brush.Color = Color.Yellow
                 End If
-                d = ParT.size / 2
-                graph(0).FillEllipse(SUBt, ParT.x - d, ParT.y - d, ParT.size, ParT.size)
+                d = part.size / 2
+                graph(0).FillEllipse(brush, part.x - d, part.y - d, part.size, part.size)
                 ' As in PrintPart: Mono needs a brush of the current colour for graph(1).
-                Using zyBrush As New SolidBrush(SUBt.Color)
-                    graph(1).FillEllipse(zyBrush, ParT.z - d, ParT.y - d, ParT.size, ParT.size)
+                Using zyBrush As New SolidBrush(brush.Color)
+                    graph(1).FillEllipse(zyBrush, part.z - d, part.y - d, part.size, part.size)
                 End Using
             End If
-            ParT = Nothing
+            part = Nothing
         Next
-        SUBt.Dispose()
+        brush.Dispose()
     End Sub
     Public Sub SelectPart(ByVal index As Integer)
         hPart(index).selected = True
