@@ -358,7 +358,7 @@ Public Class Particle
 End Class
 
 Module Mod_
-    Private mx, mouseY As Integer
+    Private mouseX, mouseY As Integer
     Private mainForm As Frm
     Private Parts As Particles
     Private Drag As Integer
@@ -410,12 +410,12 @@ Module Mod_
     End Sub
     Public Sub MovePB(ByVal sender As Integer, ByVal xorz As Integer, ByVal y As Integer)
         If Drag > -1 Then
-            Parts.MovePart(sender, xorz - mx, y - mouseY)
+            Parts.MovePart(sender, xorz - mouseX, y - mouseY)
             Parts.PrintFocus()
         End If
         ' The last position is stored even when not dragging, so the first drag step is measured
         ' from where the press happened.
-        mx = xorz
+        mouseX = xorz
         mouseY = y
     End Sub
     Public Sub UnClickPB()
