@@ -375,20 +375,20 @@ Module Mod_
         mainForm.ShowDialog()
     End Sub
 
-    Public Sub ClickPB(ByVal sender As Integer, ByVal xorz As Integer, ByVal y As Integer, ByVal button As Integer)
+    Public Sub ClickPB(ByVal pb As Integer, ByVal xorz As Integer, ByVal y As Integer, ByVal button As Integer)
         Dim x, z, sz, i, ii, iii As Integer
         If button = 1 Then
             ' GetPart only tells whether a sphere was hit; SelectParts then selects all spheres at
             ' that point.
-            Drag = Parts.GetPart(sender, xorz, y)
+            Drag = Parts.GetPart(pb, xorz, y)
             If Drag > -1 Then
-                Parts.SelectParts(sender, xorz, y)
+                Parts.SelectParts(pb, xorz, y)
             Else
                 Parts.UnselectAll()
             End If
         Else
             ' Other buttons place a grid at the click, with the unseen axis fixed at 150.
-            If sender = 0 Then
+            If pb = 0 Then
                 x = xorz
                 z = 150
             Else
@@ -408,9 +408,9 @@ Module Mod_
         End If
         Print()
     End Sub
-    Public Sub MovePB(ByVal sender As Integer, ByVal xorz As Integer, ByVal y As Integer)
+    Public Sub MovePB(ByVal pb As Integer, ByVal xorz As Integer, ByVal y As Integer)
         If Drag > -1 Then
-            Parts.MovePart(sender, xorz - mouseX, y - mouseY)
+            Parts.MovePart(pb, xorz - mouseX, y - mouseY)
             Parts.PrintFocus()
         End If
         ' The last position is stored even when not dragging, so the first drag step is measured
